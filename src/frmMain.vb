@@ -433,6 +433,7 @@ Public Class frmMain
         Else
             ArrayList_Fahrer.RemoveAt(lbFahrer.SelectedIndex)
             Listbox_Fahrer_Update()
+            elemente_aktiv_inaktiv()
         End If
     End Sub
     Public Sub Ereignisse_ordnen()
