@@ -41,40 +41,62 @@ Friend Module Ui
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Runs the action and hands the modal form it opens to reply.</summary>
-    Sub Answer(ByVal action As Action, ByVal reply As Action(Of Form))
+    ''' <summary>
+    ''' Runs the action; every message box it shows is closed and its text returned, and a file
+    ''' dialog it opens is accepted.
+    ''' </summary>
+    Function Answered(ByVal action As Action, Optional ByVal dialog As FileDialog = Nothing) As String()
+        Dim messages As New List(Of String)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each frm As Form In Application.OpenForms
-                                   If frm.Modal Then
-                                       t.Stop()
-                                       reply(frm)
+                                   If frm.Modal AndAlso frm.GetType().Name = "MessageBoxForm" Then
+                                       messages.Add(CStr(frm.GetType().GetField("msgbox_text", Hidden).GetValue(frm)))
+                                       frm.Close()
+                                       Exit For
+                                   ElseIf frm.Modal AndAlso dialog IsNot Nothing Then
+                                       CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button).PerformClick()
                                        Exit For
                                    End If
                                Next
                            End Sub
         t.Start()
         action()
-        t.Stop()
         t.Dispose()
-    End Sub
-
-    ''' <summary>Runs the action, closes the message box it shows and returns its text.</summary>
-    Function MessageOf(ByVal action As Action) As String
-        Dim text As String = Nothing
-        Answer(action, Sub(box)
-                           text = CStr(box.GetType().GetField("msgbox_text", Hidden).GetValue(box))
-                           box.Close()
-                       End Sub)
-        Return text
+        Return messages.ToArray()
     End Function
 
-    ''' <summary>Runs the action and accepts the file dialog it opens.</summary>
-    Sub Accept(ByVal dialog As FileDialog, ByVal action As Action)
-        Answer(action, Sub(frm) CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button).PerformClick())
+    Sub AddDriver(ByVal f As frmMain, ByVal name As String, ByVal vorname As String, ByVal nummer As Integer,
+                  ByVal start As Date, Optional ByVal straf As Integer = 0, Optional ByVal ausgefallen As Boolean = False)
+        Click(f.Button1)
+        f.cbOutOfRace.Checked = ausgefallen
+        Enter(f.tbName, name)
+        Enter(f.tbVorname, vorname)
+        Enter(f.tbStartnummer, CStr(nummer))
+        Enter(f.tbStraf, CStr(straf))
+        f.DateTimePicker1.Focus()
+        f.DateTimePicker1.Value = start
+        f.tabFahrer.SelectNextControl(f.DateTimePicker1, True, True, True, True)
+        Application.DoEvents()
     End Sub
 
+    ''' <summary>One round per letter; a(k) and b(k) are the A and B times of ZK k.</summary>
+    Sub SetRoute(ByVal f As frmMain, ByVal letters As String, ByVal a As Integer(), Optional ByVal b As Integer() = Nothing)
+        ShowTab(f, f.tabZeiten)
+        f.cbAnzRunden.SelectedIndex = letters.Length - 1
+        f.cbAnzZK.SelectedIndex = a.Length - 1
+        For i = 1 To letters.Length
+            CType(f.tabZeiten.Controls("cbRunde" & i), ComboBox).SelectedItem = letters(i - 1).ToString()
+        Next
+        For k = 1 To a.Length
+            Enter(f.tabZeiten.Controls("tbEtappeA" & k), CStr(a(k - 1)))
+            If b IsNot Nothing Then Enter(f.tabZeiten.Controls("tbEtappeB" & k), CStr(b(k - 1)))
+        Next
+        ShowTab(f, f.tabFahrer)
+    End Sub
+
+    ''' <summary>The list's lines with the tabs shown as blanks.</summary>
     Function Lines(ByVal lb As ListBox) As String()
-        Return lb.Items.Cast(Of Object).Select(Function(o) o.ToString()).ToArray()
+        Return lb.Items.Cast(Of Object).Select(Function(o) o.ToString().Replace(vbTab, " ")).ToArray()
     End Function
 End Module
