@@ -696,7 +696,6 @@ Public Class frmMain
             ' The binder has to be set before the first Deserialize call so that every type read
             ' from the stream goes through BindToType.
             bf.Binder = New SichererBinder()
-            ArrayList_Fahrer = Nothing
             ' The read order has to match the write order in Daten_speichern.
             ArrayList_Fahrer = bf.Deserialize(FS)
             Zeiten = bf.Deserialize(FS)

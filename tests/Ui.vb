@@ -95,6 +95,12 @@ Friend Module Ui
         ShowTab(f, f.tabFahrer)
     End Sub
 
+    Function NewFolder() As String
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "racetool-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Return dir
+    End Function
+
     ''' <summary>The list's lines with the tabs shown as blanks.</summary>
     Function Lines(ByVal lb As ListBox) As String()
         Return lb.Items.Cast(Of Object).Select(Function(o) o.ToString().Replace(vbTab, " ")).ToArray()
