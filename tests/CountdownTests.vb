@@ -2,15 +2,15 @@ Public Class CountdownTests
     <Fact>
     Public Sub NextEventsCountDownColouredByWarningAndNegativeMinutes()
         ' The start times lie around now and must stay on today's clock.
-        Do While Now.TimeOfDay.TotalMinutes < 8 OrElse Now.TimeOfDay.TotalMinutes > 1400
+        Do While Now.TimeOfDay.TotalMinutes < 7 OrElse Now.TimeOfDay.TotalMinutes > 1433
             Threading.Thread.Sleep(1000)
         Loop
         Dim f = OpenMain()
         Dim jetzt As Date = Now
         AddDriver(f, "Alt", "Anna", 1, jetzt.AddMinutes(-6))
         AddDriver(f, "Rot", "Rolf", 2, jetzt.AddMinutes(-2))
-        AddDriver(f, "Gelb", "Gabi", 3, jetzt.AddMinutes(1))
-        AddDriver(f, "Weit", "Willi", 4, jetzt.AddMinutes(30))
+        AddDriver(f, "Gelb", "Gabi", 3, jetzt.AddMinutes(2))
+        AddDriver(f, "Weit", "Willi", 4, jetzt.AddMinutes(5))
         ShowTab(f, f.tabTimer)
         f.tscbLocation.SelectedItem = "Start"
         Pump(300)
@@ -19,7 +19,7 @@ Public Class CountdownTests
         Assert.Equal("2: Rot, Rolf" & vbCrLf & "Start / Runde 1", f.lbEventText1.Text)
         Assert.StartsWith("00:0", f.tbEvent2.Text)
         Assert.Equal("3: Gelb, Gabi" & vbCrLf & "Start / Runde 1", f.lbEventText2.Text)
-        Assert.StartsWith("00:2", f.tbEvent3.Text)
+        Assert.Equal("4: Weit, Willi" & vbCrLf & "Start / Runde 1", f.lbEventText3.Text)
         Assert.Equal(Color.White, f.tbEvent3.BackColor)
         Assert.Equal("", f.tbEvent4.Text)
         Assert.Equal("", f.lbEventText5.Text)
