@@ -110,11 +110,12 @@ Public Class frmMain
     End Sub
     ''' <summary>
     ''' Matching controls are gathered first and removed afterwards, because a controls collection
-    ''' cannot change while For Each runs over it. This only acts while tabZeiten is selected.
+    ''' cannot change while For Each runs over it. This only acts once the form is created, because
+    ''' while InitializeComponent runs the controls on tabZeiten do not have their names yet.
     ''' </summary>
     Public Sub Elemente_loeschen()
         Dim Liste As List(Of Control)
-        If Me.tabControl.SelectedTab Is Me.tabZeiten Then
+        If Me.Created Then
             Liste = New List(Of Control)
             For Each LI As Control In Me.tabZeiten.Controls
                 If TypeOf LI Is TextBox Then
@@ -139,7 +140,7 @@ Public Class frmMain
     End Sub
     Public Sub Elemente_ABC_loeschen()
         Dim Liste As List(Of Control)
-        If Me.tabControl.SelectedTab Is Me.tabZeiten Then
+        If Me.Created Then
             Liste = New List(Of Control)
             For Each LI As Control In Me.tabZeiten.Controls
                 If TypeOf LI Is ComboBox Then

@@ -26,7 +26,11 @@ Public Class FileTests
         Assert.Empty(Answered(Sub() g.tsbOpen.PerformClick(), g.OpenFileDialog1))
         Assert.Equal({"7: Meier,Hans"}, Lines(g.lbFahrer))
         Assert.Equal("4", g.cbAnzZK.Text)
-        Assert.Equal("20", g.tabZeiten.Controls("tbEtappeA1").Text)
+        Dim felder = g.tabZeiten.Controls.Cast(Of Control)().Select(Function(c) c.Name)
+        Assert.Equal({"cbRunde1", "cbRunde2"}, felder.Where(Function(n) n.StartsWith("cbRunde")))
+        Assert.Equal({"20", "10", "10", "10"}, g.tabZeiten.Controls.Cast(Of Control)().
+                     Where(Function(c) c.Name.StartsWith("tbEtappeA")).Select(Function(c) c.Text))
+        Assert.Equal(4, felder.Count(Function(n) n.StartsWith("lbEtappe")))
         ShowTab(g, g.tabListen)
         Assert.Equal(9, g.lbEreignisse.Items.Count)
         Assert.Equal({"09:32 Start/R1 #7 Meier, Hans", "09:52 ZK1/R1 #7 Meier, Hans"}, Lines(g.lbEreignisse).Take(2))
