@@ -167,11 +167,11 @@ Public Class frmMain
     Public Sub zeiten_speichern()
         ' Zeiten row 1/2/3 holds the A/B/C times and column k holds checkpoint k. Index 0 is never
         ' written. The array bound of 10 matches the 1–10 choices in cbAnzZK. Empty or non-numeric
-        ' text makes the conversion throw.
+        ' text counts as 0.
         For i = 1 To Anz_ZK Step 1
-            Zeiten(1, i) = CType(tabZeiten.Controls.Item(CStr("tbEtappeA" & i).ToString).Text, Integer)
-            Zeiten(2, i) = CType(tabZeiten.Controls.Item(CStr("tbEtappeB" & i).ToString).Text, Integer)
-            Zeiten(3, i) = CType(tabZeiten.Controls.Item(CStr("tbEtappeC" & i).ToString).Text, Integer)
+            Zeiten(1, i) = Val(tabZeiten.Controls.Item(CStr("tbEtappeA" & i).ToString).Text)
+            Zeiten(2, i) = Val(tabZeiten.Controls.Item(CStr("tbEtappeB" & i).ToString).Text)
+            Zeiten(3, i) = Val(tabZeiten.Controls.Item(CStr("tbEtappeC" & i).ToString).Text)
         Next
     End Sub
 
@@ -208,7 +208,7 @@ Public Class frmMain
         tbName.Select()
     End Sub
     Private Sub lbFahrer_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbFahrer.SelectedIndexChanged
-        Fahrer_laden()
+        If lbFahrer.SelectedIndex > -1 Then Fahrer_laden()
         elemente_aktiv_inaktiv()
     End Sub
     Public Sub Fahrer_laden()
@@ -234,12 +234,12 @@ Public Class frmMain
         Dim S_std, S_min As Integer
         ArrayList_Fahrer(lbFahrer.SelectedIndex).name = tbName.Text
         ArrayList_Fahrer(lbFahrer.SelectedIndex).Vorname = tbVorname.Text
-        ArrayList_Fahrer(lbFahrer.SelectedIndex).Startnummer = tbStartnummer.Text
+        ArrayList_Fahrer(lbFahrer.SelectedIndex).Startnummer = Val(tbStartnummer.Text)
         S_std = DateTimePicker1.Value.Hour
         S_min = DateTimePicker1.Value.Minute
         ' Seconds are dropped, so 09:30 is stored as 570.
         ArrayList_Fahrer(lbFahrer.SelectedIndex).Startzeit = (S_std * 60) + S_min
-        ArrayList_Fahrer(lbFahrer.SelectedIndex).Strafminuten = tbStraf.Text
+        ArrayList_Fahrer(lbFahrer.SelectedIndex).Strafminuten = Val(tbStraf.Text)
         ArrayList_Fahrer(lbFahrer.SelectedIndex).outofrace = cbOutOfRace.Checked
         Listbox_Fahrer_Update()
     End Sub
@@ -433,6 +433,9 @@ Public Class frmMain
             MsgBox("Bitte wählen Sie einen Fahrer aus der Liste", MsgBoxStyle.Information)
         Else
             ArrayList_Fahrer.RemoveAt(lbFahrer.SelectedIndex)
+            ' The events hold driver indices, so they are dropped here; entering the list or
+            ' timer tab builds them again.
+            ArrayList_Ereignisse.Clear()
             Listbox_Fahrer_Update()
             elemente_aktiv_inaktiv()
         End If
@@ -502,8 +505,8 @@ Public Class frmMain
     End Sub
     'setzt den Hintergrund der Textbox Strafe je nach wert in Rot oder in White
     Private Sub tbStraf_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbStraf.TextChanged
-        ' CDbl throws if the text is empty or not numeric.
-        If CDbl(tbStraf.Text) > 0 Then
+        ' Val reads empty or non-numeric text as 0.
+        If Val(tbStraf.Text) > 0 Then
             tbStraf.BackColor = Color.Salmon
         Else
             tbStraf.BackColor = Color.White
@@ -671,7 +674,7 @@ Public Class frmMain
         Try
             SaveFileDialog1.FileName = Format(Now, "yyyyMMdd_HHmmss") & "_Racetool.dat"
             If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
-            Dim FS As New FileStream(SaveFileDialog1.FileName, FileMode.Create)
+            Using FS As New FileStream(SaveFileDialog1.FileName, FileMode.Create)
 
             Dim bf As New BinaryFormatter
             ' The write order of drivers, Zeiten, Anz_Runden and Anz_ZK is the file format.
@@ -681,7 +684,7 @@ Public Class frmMain
             bf.Serialize(FS, Zeiten)
             bf.Serialize(FS, Anz_Runden)
             bf.Serialize(FS, Anz_ZK)
-            FS.Close()
+            End Using
         Catch ex As Exception
             ' The error message is only shown when a file name is set.
             If Not SaveFileDialog1.FileName = "" Then
@@ -692,23 +695,26 @@ Public Class frmMain
     Private Sub Daten_laden(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbOpen.Click
         If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         Try
-            Dim FS As New FileStream(OpenFileDialog1.FileName, FileMode.Open)
+            Using FS As New FileStream(OpenFileDialog1.FileName, FileMode.Open)
             Dim bf As New BinaryFormatter
             ' The binder has to be set before the first Deserialize call so that every type read
             ' from the stream goes through BindToType.
             bf.Binder = New SichererBinder()
             ' The read order has to match the write order in Daten_speichern.
-            ArrayList_Fahrer = bf.Deserialize(FS)
+            Dim Fahrerliste As ArrayList = bf.Deserialize(FS)
             Zeiten = bf.Deserialize(FS)
             Anz_Runden = CInt(bf.Deserialize(FS))
             Anz_ZK = CInt(bf.Deserialize(FS))
-            FS.Close()
+            ' The drivers are taken over only once the whole file has been read.
+            ArrayList_Fahrer = Fahrerliste
+            End Using
             cbAnzRunden.Text = Anz_Runden
             cbAnzZK.Text = Anz_ZK
             ' The tbEtappeA/B/C textboxes for the loaded Anz_ZK have to exist already, because
             ' they are looked up by name.
             zeiten_to_textbox()
             Listbox_Fahrer_Update()
+            Ereignisse_Update()
         Catch ex As Exception
             If Not OpenFileDialog1.FileName = "" Then
                 MsgBox("Beim Laden der Datei ist ein Fehler aufgetreten.", MsgBoxStyle.Information)
@@ -758,8 +764,8 @@ Public Class frmMain
         Systemzeit_setzen()
     End Sub
     ''' <summary>
-    ''' The schedule is rebuilt only on entering the list or timer tab or when a filter changes.
-    ''' Driver and time edits show up there only after one of these.
+    ''' The schedule is rebuilt only on entering the list or timer tab, when a filter changes or
+    ''' when a file is loaded. Driver and time edits show up there only after one of these.
     ''' </summary>
     Private Sub Ereignisse_Update() Handles tabListen.Enter, tabTimer.Enter, tscbLocation.TextChanged, tscbFahrer.TextChanged
         ArrayList_Ereignisse_zusammenstellen()

@@ -30,9 +30,14 @@ Public Class CountdownTests
         Next
         Assert.Equal({Color.White, Color.Yellow}, seen.OrderBy(Function(c) c.Name))
 
+        ShowTab(f, f.tabFahrer)
+        f.lbFahrer.SelectedIndex = 1
+        Click(f.btnDel)
+        Pump(1100)
+        ShowTab(f, f.tabTimer)
         f.tscbLocation.SelectedItem = "ZK1"
         Pump(300)
-        Assert.Equal("2: Rot, Rolf", f.lbEventText1.Text)
+        Assert.Equal("3: Gelb, Gabi", f.lbEventText1.Text)
         f.Close()
     End Sub
 

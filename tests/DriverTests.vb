@@ -38,6 +38,12 @@ Public Class DriverTests
         Assert.Equal("0", f.tbStraf.Text)
         Assert.Equal(0, f.ArrayList_Fahrer(0).Strafminuten)
         Assert.Equal(Color.White, f.tbStraf.BackColor)
+        ' Emptied number fields count as 0.
+        Enter(f.tbStraf, "")
+        Enter(f.tbStartnummer, "")
+        Click(f.btStrafPlus)
+        Assert.Equal("1", f.tbStraf.Text)
+        Assert.Equal({"0: Name,Vorname"}, Lines(f.lbFahrer))
         f.Close()
     End Sub
 

@@ -34,6 +34,13 @@ Public Class FileTests
         ShowTab(g, g.tabListen)
         Assert.Equal(9, g.lbEreignisse.Items.Count)
         Assert.Equal({"09:32 Start/R1 #7 Meier, Hans", "09:52 ZK1/R1 #7 Meier, Hans"}, Lines(g.lbEreignisse).Take(2))
+
+        ShowTab(g, g.tabFahrer)
+        Click(g.Button1)
+        ShowTab(g, g.tabListen)
+        Assert.Equal(18, g.lbEreignisse.Items.Count)
+        Assert.Empty(Answered(Sub() g.tsbOpen.PerformClick(), g.OpenFileDialog1))
+        Assert.Equal(9, g.lbEreignisse.Items.Count)
         g.Close()
     End Sub
 
@@ -42,8 +49,8 @@ Public Class FileTests
         Dim dir = NewFolder()
         Using s = File.Create(Path.Combine(dir, "fremd.dat"))
             Dim bf As New BinaryFormatter
-            bf.Serialize(s, New ArrayList From {New Point(1, 2)})
-            bf.Serialize(s, New Integer(3, 10) {})
+            bf.Serialize(s, New ArrayList From {New Driver With {.Name = "Fremd"}})
+            bf.Serialize(s, New Point(1, 2))
             bf.Serialize(s, 1)
             bf.Serialize(s, 1)
         End Using
@@ -52,6 +59,7 @@ Public Class FileTests
         f.OpenFileDialog1.InitialDirectory = dir
         f.OpenFileDialog1.FileName = "fremd.dat"
         Assert.Equal({"Beim Laden der Datei ist ein Fehler aufgetreten."}, Answered(Sub() f.tsbOpen.PerformClick(), f.OpenFileDialog1))
+        Assert.Equal("Meier", f.ArrayList_Fahrer(0).Name)
         Click(f.Button1)
         Assert.Equal({"7: Meier,Hans", "0: Name,Vorname"}, Lines(f.lbFahrer))
         f.Close()

@@ -23,10 +23,12 @@ Public Class ScheduleTests
         Assert.Null(f.tabZeiten.Controls("tbEtappeA5"))
         Enter(f.tabZeiten.Controls("tbEtappeA1"), "20")
         Enter(f.tabZeiten.Controls("tbEtappeC4"), "7")
+        Enter(f.tabZeiten.Controls("tbEtappeB2"), "")
         Assert.Equal(0, f.Zeiten(3, 4))
         ShowTab(f, f.tabFahrer)
         Assert.Equal(20, f.Zeiten(1, 1))
         Assert.Equal(7, f.Zeiten(3, 4))
+        Assert.Equal(0, f.Zeiten(2, 2))
         Assert.Equal({"alle", "Start", "ZK1", "ZK2", "ZK3", "ZK4", "Ziel"}, f.tscbLocation.Items.Cast(Of String))
         f.Close()
     End Sub
