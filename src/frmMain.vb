@@ -169,25 +169,25 @@ Public Class frmMain
         ' written. The array bound of 10 matches the 1–10 choices in cbAnzZK. Empty or non-numeric
         ' text counts as 0.
         For i = 1 To Anz_ZK Step 1
-            Zeiten(1, i) = Val(tabZeiten.Controls.Item(CStr("tbEtappeA" & i).ToString).Text)
-            Zeiten(2, i) = Val(tabZeiten.Controls.Item(CStr("tbEtappeB" & i).ToString).Text)
-            Zeiten(3, i) = Val(tabZeiten.Controls.Item(CStr("tbEtappeC" & i).ToString).Text)
+            Zeiten(1, i) = Val(tabZeiten.Controls.Item("tbEtappeA" & i).Text)
+            Zeiten(2, i) = Val(tabZeiten.Controls.Item("tbEtappeB" & i).Text)
+            Zeiten(3, i) = Val(tabZeiten.Controls.Item("tbEtappeC" & i).Text)
         Next
     End Sub
 
     Public Sub zeiten_to_textbox()
         For i = 1 To Anz_ZK Step 1
-            tabZeiten.Controls.Item(CStr("tbEtappeA" & i).ToString).Text = Zeiten(1, i)
-            tabZeiten.Controls.Item(CStr("tbEtappeB" & i).ToString).Text = Zeiten(2, i)
-            tabZeiten.Controls.Item(CStr("tbEtappeC" & i).ToString).Text = Zeiten(3, i)
+            tabZeiten.Controls.Item("tbEtappeA" & i).Text = Zeiten(1, i)
+            tabZeiten.Controls.Item("tbEtappeB" & i).Text = Zeiten(2, i)
+            tabZeiten.Controls.Item("tbEtappeC" & i).Text = Zeiten(3, i)
         Next
     End Sub
 
     Public Sub zeiten_laden()
         For i = 1 To Anz_ZK Step 1
-            tabZeiten.Controls.Item(CStr("tbEtappeA" & i).ToString).Text = Zeiten(1, i)
-            tabZeiten.Controls.Item(CStr("tbEtappeB" & i).ToString).Text = Zeiten(2, i)
-            tabZeiten.Controls.Item(CStr("tbEtappeC" & i).ToString).Text = Zeiten(3, i)
+            tabZeiten.Controls.Item("tbEtappeA" & i).Text = Zeiten(1, i)
+            tabZeiten.Controls.Item("tbEtappeB" & i).Text = Zeiten(2, i)
+            tabZeiten.Controls.Item("tbEtappeC" & i).Text = Zeiten(3, i)
         Next
     End Sub
 
