@@ -244,8 +244,8 @@ Public Class frmMain
         Listbox_Fahrer_Update()
     End Sub
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        For Each lbx As Object In Me.tabControl.TabPages
-            lbx.backcolor = ColorTranslator.FromHtml(BackColorHEX)
+        For Each Seite As Object In Me.tabControl.TabPages
+            Seite.backcolor = ColorTranslator.FromHtml(BackColorHEX)
         Next
         lbClockMain.ForeColor = ColorTranslator.FromHtml("#0066CC")
 
@@ -370,7 +370,7 @@ Public Class frmMain
         lbZeiten.Text = tmp
     End Sub
 
-    Private Sub dbRunden_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAnzRunden.SelectedIndexChanged
+    Private Sub cbRunden_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAnzRunden.SelectedIndexChanged
         Dim i, H, V, Breit, Start As Integer
         Dim cb As ComboBox
         ' The items run from "1" to "10", so the count is the index + 1.
@@ -514,10 +514,10 @@ Public Class frmMain
     End Sub
 
     Private Sub Timer_aktualisieren()
-        Dim i, ZeitEvent As Integer
+        Dim i, Namensmuster As Integer
         Dim Sekunden As Double
         Dim Timevar As Double
-        Dim Rest As Boolean
+        Dim Zusatz As Boolean
         Dim tmpEreignis As Ereignis
         Dim zähler As Integer = 0
         tmpEreignis = New Ereignis
@@ -527,15 +527,15 @@ Public Class frmMain
         ' The slots follow the order of ArrayList_Ereignisse, which lbEreignisse_Update sorts when
         ' the list is rebuilt. The timer itself does not sort.
         For Each tmpEreignis In ArrayList_Ereignisse
-            Rest = False
+            Zusatz = False
             Timevar = tmpEreignis.GetTimeLeft(zeit)
             ' TMinus is the negated Negativminuten setting. With 5, an event stays in the
             ' countdown until its remaining time reaches -5.
             If Timevar > TMinus Then                 'Bereich vor dem Ereignis bis NULL 
-                If Locationcheck(tmpEreignis, Rest) = True And Fahrercheck(tmpEreignis) = True _
+                If Locationcheck(tmpEreignis, Zusatz) = True And Fahrercheck(tmpEreignis) = True _
                     And ArrayList_Fahrer(tmpEreignis.IndexFahrerArray).OutOfRace = False Then
                     zähler = zähler + 1
-                    ZeitEvent = GetNamensmuster()
+                    Namensmuster = GetNamensmuster()
                     Dim Minuten_A, Minuten_B, Minuten_C As Integer
                     Minuten_A = Int(Timevar / 60)
                     Minuten_B = Int(Timevar - Minuten_A * 60)
@@ -543,12 +543,12 @@ Public Class frmMain
                     ' The counter picks the designer controls tbEvent1..5 and lbEventText1..5 by
                     ' name, so it must not exceed 5.
                     tabTimer.Controls.Item("tbEvent" & zähler).Text = MinutesToTime(CSng(Timevar), True)
-                    If Rest = True Then
+                    If Zusatz = True Then
                         tabTimer.Controls.Item("lbEventText" & zähler).Text = ArrayList_Fahrer(tmpEreignis.IndexFahrerArray).Startnummer & ": " & _
-                                ArrayList_Fahrer(tmpEreignis.IndexFahrerArray).getName(ZeitEvent) & vbCrLf & tmpEreignis.Bezeichnung & " / Runde " & tmpEreignis.Runde
+                                ArrayList_Fahrer(tmpEreignis.IndexFahrerArray).getName(Namensmuster) & vbCrLf & tmpEreignis.Bezeichnung & " / Runde " & tmpEreignis.Runde
                     Else
                         tabTimer.Controls.Item("lbEventText" & zähler).Text = ArrayList_Fahrer(tmpEreignis.IndexFahrerArray).Startnummer & ": " & _
-                                ArrayList_Fahrer(tmpEreignis.IndexFahrerArray).getName(ZeitEvent)
+                                ArrayList_Fahrer(tmpEreignis.IndexFahrerArray).getName(Namensmuster)
                     End If
                     ' In the warning window [0, WarnMin) the box alternates yellow and white on
                     ' even and odd seconds. Once the time is below zero it turns red.
