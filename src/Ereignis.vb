@@ -24,10 +24,6 @@ Public Class Ereignis
             Throw New Exception("Object is not MyObject")
         End If
         Dim e As Ereignis = CType(obj, Ereignis)
-        Dim result As Integer = Me.Zeit.CompareTo(e.Zeit)
-        If result = 0 Then
-            Return Me.Zeit.CompareTo(e.Zeit)
-        End If
-        Return result
+        Return Me.Zeit.CompareTo(e.Zeit)
     End Function
 End Class

@@ -299,7 +299,7 @@ Public Class frmMain
     ''' penalty minutes and A-times 20/30/25 gives Start 602, ZK1 622, ZK2 652 and ZK3 677.
     ''' </summary>
     Public Sub ArrayList_Ereignisse_zusammenstellen()
-        Dim i, j, k, minute As Integer
+        Dim i, j, k As Integer
         Dim startzeit_plus_straf As Long
         Dim zähler As Integer
         Dim ereignisindex As Integer
@@ -396,11 +396,9 @@ Public Class frmMain
     End Sub
 
     Private Sub lbEreignisse_Update()
-        Dim i As Integer
         lbEreignisse.Items.Clear()
         Ereignisse_ordnen()
         Dim tmp As Ereignis
-        tmp = New Ereignis
         Dim minutes As String
         Dim Namensmuster As Integer
 
@@ -420,7 +418,6 @@ Public Class frmMain
     ''' Returns 0 when no pattern is checked. The value is passed on to getName.
     ''' </summary>
     Private Function GetNamensmuster() As Integer
-        Dim i As Integer
         If rbNamensmusterNV.Checked = True Then Return 1
         If rbNamensmusterN.Checked = True Then Return 2
         If rbNamensmusterV.Checked = True Then Return 3
@@ -514,13 +511,11 @@ Public Class frmMain
     End Sub
 
     Private Sub Timer_aktualisieren()
-        Dim i, Namensmuster As Integer
-        Dim Sekunden As Double
+        Dim Namensmuster As Integer
         Dim Timevar As Double
         Dim Zusatz As Boolean
         Dim tmpEreignis As Ereignis
         Dim zähler As Integer = 0
-        tmpEreignis = New Ereignis
         ' The current time is taken as fractional minutes since midnight so it can be compared
         ' with Ereignis.Zeit. Example: 14:30:45 gives 870.75.
         Dim zeit As Double = Now.Hour * 60 + Now.Minute + Now.Second / 60
@@ -536,10 +531,6 @@ Public Class frmMain
                     And ArrayList_Fahrer(tmpEreignis.IndexFahrerArray).OutOfRace = False Then
                     zähler = zähler + 1
                     Namensmuster = GetNamensmuster()
-                    Dim Minuten_A, Minuten_B, Minuten_C As Integer
-                    Minuten_A = Int(Timevar / 60)
-                    Minuten_B = Int(Timevar - Minuten_A * 60)
-                    Minuten_C = Timevar - (Minuten_A * 60) - Minuten_B
                     ' The counter picks the designer controls tbEvent1..5 and lbEventText1..5 by
                     ' name, so it must not exceed 5.
                     tabTimer.Controls.Item("tbEvent" & zähler).Text = MinutesToTime(CSng(Timevar), True)
@@ -821,7 +812,6 @@ Public Class frmMain
     End Sub
 
     Private Sub tsbtClip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtClip.Click
-        Dim tmp As ListBox = New ListBox
         Try
             If tabControl.SelectedTab.Name = "tabFahrer" Then
                 CopyListBoxToClipboard(lbFahrer)
